@@ -5,9 +5,15 @@ Public Class frm_SAndPi
         ' Tag must not be Nothing before the first Notify_Start reads it.
         myNotify.NotifyIconBar.Tag = ""
 
-        ' Under Mono only the thread that shows the tray icon may hide it: with an icon set,
-        ' Notify_Start shows it on this thread, and the timer ticks here too.
+        ' Under Mono the tray icon is hidden only from the thread that first showed it: show it
+        ' here once, with its text, and let the timer tick here.
         myNotify.NotifyIconBar.Icon = My.Resources.normal
+
+        myNotify.NotifyIconBar.Text = myNotify.MainTitle
+
+        myNotify.NotifyIconBar.Visible = True
+
+        myNotify.NotifyIconBar.Visible = False
 
         myNotify.myTimer.SynchronizingObject = Me
 
@@ -26,6 +32,9 @@ Public Class frm_SAndPi
     Private Sub btnShow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnShow.Click
 
         myNotify.TimeSec = txtSeconds.Text
+
+        ' Without an icon, Mono shows it from the worker once the colour is set.
+        If Not myNotify.NotifyIconBar.Visible Then myNotify.NotifyIconBar.Icon = Nothing
 
         myNotify.Notify_Start(cmbColor.Text, txtTitle.Text, txtText.Text, cmbSymbol.Text, False)
 
