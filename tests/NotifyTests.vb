@@ -5,10 +5,8 @@ Public Class NotifyTests
 
     Private Shared ReadOnly Tray As NotifyIcon = myNotify.NotifyIconBar
 
-    Private Shared ReadOnly Before As Icon = SystemIcons.Error
-
-    ' Opens the main window as the program does, fills its inputs and clicks Show.
-    Private Shared Function Show(ByVal colour As String, ByVal title As String, ByVal symbol As String, ByVal seconds As String) As frm_SAndPi
+    ' Opens the main window as the program does and fills its inputs.
+    Private Shared Function Open(ByVal colour As String, ByVal title As String, ByVal symbol As String, ByVal seconds As String) As frm_SAndPi
         Dim f As New frm_SAndPi
         f.Show()
         f.Controls("cmbColor").Text = colour
@@ -16,11 +14,12 @@ Public Class NotifyTests
         f.Controls("txtText").Text = title & " text"
         f.Controls("cmbSymbol").Text = symbol
         f.Controls("txtSeconds").Text = seconds
-        Tray.Icon = Before
-        Tray.BalloonTipTitle = "Before"
-        CType(f.Controls("btnShow"), Button).PerformClick()
         Return f
     End Function
+
+    Private Shared Sub Click(ByVal f As frm_SAndPi, ByVal button As String)
+        CType(f.Controls(button), Button).PerformClick()
+    End Sub
 
     ' Pumps the window's messages until the condition holds or the limit passes.
     Private Shared Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 15) As Boolean
@@ -48,7 +47,8 @@ Public Class NotifyTests
 
     <Fact>
     Public Sub ShowGivesTheChosenNotificationUntilTheTimerHidesIt()
-        Dim f = Show("red", "Backup", "warn", "2")
+        Dim f = Open("red", "Backup", "warn", "2")
+        Click(f, "btnShow")
         Assert.True(WaitFor(AddressOf Shown))
         Assert.True(Tray.Visible)
         AssertColour(220, 0, 0)
@@ -62,17 +62,20 @@ Public Class NotifyTests
 
     <Fact>
     Public Sub StopHidesTheIcon()
-        Dim f = Show("green", "Sync", "info", "3")
+        Dim f = Open("green", "Sync", "info", "3")
+        Click(f, "btnShow")
         Assert.True(WaitFor(AddressOf Shown))
         Assert.True(Tray.Visible)
-        CType(f.Controls("btnStop"), Button).PerformClick()
+        Click(f, "btnStop")
         Assert.False(Tray.Visible)
         Close(f)
     End Sub
 
     <Fact>
     Public Sub UnknownColourAndSymbolFallBackToNormalAndInfo()
-        Dim f = Show("purple", "Odd", "sparkle", "1")
+        Dim f = Open("purple", "Odd", "sparkle", "1")
+        Tray.BalloonTipIcon = ToolTipIcon.Error
+        Click(f, "btnShow")
         Assert.True(WaitFor(AddressOf Shown))
         AssertColour(128, 128, 128)
         Assert.Equal(ToolTipIcon.Info, Tray.BalloonTipIcon)
@@ -81,12 +84,17 @@ Public Class NotifyTests
 
     <Fact>
     Public Sub NonNumericSecondsSkipTheIconAndBalloon()
-        Dim f = Show("blue", "After", "error", "soon")
+        Dim f = Open("blue", "After", "error", "soon")
+        Dim before As Icon = SystemIcons.Error
+        Tray.Icon = before
+        Tray.BalloonTipTitle = "Before"
+        Tray.Visible = True
+        Click(f, "btnShow")
         ' Nothing marks the end of a skipped run: the worker gets a second.
         Assert.False(WaitFor(AddressOf Shown, 1))
         Assert.Equal("blue", Tray.Tag)
         Assert.Equal("Before", Tray.BalloonTipTitle)
-        Assert.Same(Before, Tray.Icon)
+        Assert.Same(before, Tray.Icon)
         myNotify.myTimer.Enabled = False
         Close(f)
     End Sub
