@@ -2,9 +2,6 @@ Public Class frm_SAndPi
 
     Private Sub frm_SAndPi_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
-        ' Tag must not be Nothing before the first Notify_Start reads it.
-        myNotify.NotifyIconBar.Tag = ""
-
         ' Under Mono the tray icon is hidden only from the thread that first showed it: show it
         ' here once, with its text, and let the timer tick here.
         myNotify.NotifyIconBar.Icon = My.Resources.normal

@@ -48,9 +48,9 @@ Public Class myNotify
 
             NotifyIconBar.Visible = True
 
-            ' The Elapsed handler is attached only while Tag is empty, so later calls that find a
-            ' colour or "off" do not attach it again.
-            If NotifyIconBar.Tag.ToString = "" Then
+            ' The Elapsed handler is attached only while Tag is unset or empty, so later calls that
+            ' find a colour or "off" do not attach it again.
+            If NotifyIconBar.Tag Is Nothing OrElse NotifyIconBar.Tag.ToString = "" Then
 
                 AddHandler myTimer.Elapsed, AddressOf myTimerTick
 
