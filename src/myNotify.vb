@@ -124,7 +124,7 @@ Public Class myNotify
 
             ' TimeSec is in seconds. For example, "25" gives 25000 ms. Non-numeric text throws
             ' here, and the icon and balloon steps are skipped.
-            myTimer.Interval = CInt(CStr(TimeSec)) * 1000
+            myTimer.Interval = CInt(TimeSec) * 1000
 
             Select Case IconColor
 
@@ -173,7 +173,7 @@ Public Class myNotify
 
             NotifyIconBar.Visible = True
 
-            NotifyIconBar.ShowBalloonTip(CInt(CStr(TimeSec)) * 1000)
+            NotifyIconBar.ShowBalloonTip(CInt(TimeSec) * 1000)
             ' This must come after the balloon is shown so that the next timer tick hides the
             ' icon.
             NotifyIconBar.Tag = "off"
