@@ -98,17 +98,17 @@ Public Class myNotify
 
             System.Threading.Thread.Sleep(1)
 
-            Dim backgroundWorker3 As New System.ComponentModel.BackgroundWorker()
+            Dim backgroundWorker As New System.ComponentModel.BackgroundWorker()
 
-            backgroundWorker3.WorkerReportsProgress = False
+            backgroundWorker.WorkerReportsProgress = False
 
-            backgroundWorker3.WorkerSupportsCancellation = False
+            backgroundWorker.WorkerSupportsCancellation = False
 
-            AddHandler backgroundWorker3.DoWork, AddressOf backgroundWorker3_DoWork
+            AddHandler backgroundWorker.DoWork, AddressOf backgroundWorker_DoWork
 
-            AddHandler backgroundWorker3.RunWorkerCompleted, AddressOf RunWorker3Completed
+            AddHandler backgroundWorker.RunWorkerCompleted, AddressOf backgroundWorker_RunWorkerCompleted
 
-            backgroundWorker3.RunWorkerAsync()
+            backgroundWorker.RunWorkerAsync()
 
 
         Catch ex As Exception
@@ -118,7 +118,7 @@ Public Class myNotify
     End Sub
 
 
-    Public Shared Sub backgroundWorker3_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Public Shared Sub backgroundWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
 
         Try
 
@@ -185,7 +185,7 @@ Public Class myNotify
 
     End Sub
 
-    Public Shared Sub RunWorker3Completed(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Public Shared Sub backgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
 
         Try
 
